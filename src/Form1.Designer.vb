@@ -51,6 +51,7 @@ Partial Class Form1
         Me.cmdAllPoll = New System.Windows.Forms.Button()
         Me.cmdFindLstn = New System.Windows.Forms.Button()
         Me.cmdRST = New System.Windows.Forms.Button()
+        Me.cmdCLS = New System.Windows.Forms.Button()
         Me.cmdTrig = New System.Windows.Forms.Button()
         Me.cmdSPoll = New System.Windows.Forms.Button()
         Me.cmdDevClr = New System.Windows.Forms.Button()
@@ -460,6 +461,21 @@ Partial Class Form1
         Me.ToolTip1.SetToolTip(Me.cmdRST, "Sends *RST to the set device")
         Me.cmdRST.UseVisualStyleBackColor = False
         '
+        'cmdCLS
+        '
+        Me.cmdCLS.BackColor = System.Drawing.SystemColors.Control
+        Me.cmdCLS.Cursor = System.Windows.Forms.Cursors.Default
+        Me.cmdCLS.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmdCLS.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.cmdCLS.Location = New System.Drawing.Point(10, 143)
+        Me.cmdCLS.Name = "cmdCLS"
+        Me.cmdCLS.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.cmdCLS.Size = New System.Drawing.Size(112, 25)
+        Me.cmdCLS.TabIndex = 49
+        Me.cmdCLS.Text = "Send *CLS"
+        Me.ToolTip1.SetToolTip(Me.cmdCLS, "Sends *CLS to the set device")
+        Me.cmdCLS.UseVisualStyleBackColor = False
+        '
         'cmdTrig
         '
         Me.cmdTrig.BackColor = System.Drawing.SystemColors.Control
@@ -818,12 +834,13 @@ Partial Class Form1
         Me.frm488_2.Controls.Add(Me.cmdAllPoll)
         Me.frm488_2.Controls.Add(Me.cmdFindLstn)
         Me.frm488_2.Controls.Add(Me.cmdRST)
+        Me.frm488_2.Controls.Add(Me.cmdCLS)
         Me.frm488_2.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.frm488_2.ForeColor = System.Drawing.SystemColors.ControlText
         Me.frm488_2.Location = New System.Drawing.Point(511, 270)
         Me.frm488_2.Name = "frm488_2"
         Me.frm488_2.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.frm488_2.Size = New System.Drawing.Size(128, 147)
+        Me.frm488_2.Size = New System.Drawing.Size(128, 177)
         Me.frm488_2.TabIndex = 44
         Me.frm488_2.TabStop = False
         Me.frm488_2.Text = "  488.2 Commands"
@@ -1123,6 +1140,7 @@ Partial Class Form1
     Public WithEvents cmdAllPoll As System.Windows.Forms.Button
     Public WithEvents cmdFindLstn As System.Windows.Forms.Button
     Public WithEvents cmdRST As System.Windows.Forms.Button
+    Public WithEvents cmdCLS As System.Windows.Forms.Button
     Public WithEvents frm488_2 As System.Windows.Forms.GroupBox
     Public WithEvents cmdTrig As System.Windows.Forms.Button
     Public WithEvents cmdSPoll As System.Windows.Forms.Button

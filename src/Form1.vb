@@ -175,7 +175,7 @@ AllPollDone:
 AllPollExit:
         GPIBSignals()
     End Sub
-    Private Sub cmdCLS_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub cmdCLS_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdCLS.Click
         Dim count As Short, cmdstr As String
 
         txtError.Visible = False
@@ -364,7 +364,7 @@ FindLastnCont:
         ' list.
         Devlist(FoundNum) = -1 'Terminate address list
 FindLastnCont1:
-        txtAddr.Text = Str(founddev)
+        txtAddr.Text = CStr(founddev)
         addr = addrv
         GPIBSignals()
     End Sub
@@ -540,9 +540,9 @@ SendIFCDone:
             End If
         Else
             ' Every CR is shown as <cr> and every LF as <lf>. Each replacement makes the string 3
-            ' characters longer.
-            KK = Len(RdStrF)            'Replace CF with <cf> or LF with <lf>
-            Do While InStr(RdStrF, vbCr) <> 0
+            ' characters longer, so KK is taken again before each one.
+            Do While InStr(RdStrF, vbCr) <> 0   'Replace CF with <cf> or LF with <lf>
+                KK = Len(RdStrF)
                 J = InStr(RdStrF, vbCr)
                 If J = 1 Then
                     RdStrF = "<cr>" + VB.Right(RdStrF, KK - J)
@@ -550,8 +550,8 @@ SendIFCDone:
                     RdStrF = VB.Left(RdStrF, J - 1) + "<cr>" + VB.Right(RdStrF, KK - J)
                 End If
             Loop
-            KK = Len(RdStrF)
             Do While InStr(RdStrF, vbLf) <> 0
+                KK = Len(RdStrF)
                 J = InStr(RdStrF, vbLf)
                 If J = 1 Then
                     RdStrF = "<lf>" + VB.Right(RdStrF, KK - J)
@@ -815,6 +815,7 @@ TrigDone:
         cmdFindRQS.Enabled = False
         cmdAllPoll.Enabled = False
         cmdRST.Enabled = False
+        cmdCLS.Enabled = False
         cmdGTL.Enabled = False
         cmdLLO.Enabled = False
         frmTimeout.Enabled = False
@@ -947,7 +948,6 @@ foundCtlr:
         ' The first device FindLstn found becomes the current device.
         If FoundFlg = 1 Then   'Set first found device as the current device
             dev = CShort(founddev)
-            addr = CShort(founddev)
             Device = CShort(founddev)
             txtAddr.Text = CStr(Device)
         End If
@@ -968,6 +968,7 @@ foundCtlr:
         cmdFindRQS.Enabled = True
         cmdAllPoll.Enabled = True
         cmdRST.Enabled = True
+        cmdCLS.Enabled = True
         cmdGTL.Enabled = True
         cmdLLO.Enabled = True
 
@@ -1192,7 +1193,6 @@ Startover1:
 
             If FoundFlg = 1 Then   'Set first found device as the current device
                 dev = CShort(founddev)
-                addr = CShort(founddev)
                 Device = CShort(founddev)
                 txtAddr.Text = CStr(Device)
             End If
@@ -1237,10 +1237,11 @@ GTLDone:
 
     ''' <summary>
     ''' Timeout codes 9, 10, 11, 12, 13 and 0 match the labels 100ms, 300ms, 1sec, 3sec, 10sec and
-    ''' None. Bound only to RadioButton1.CheckedChanged; the branches read whichever button is
+    ''' None. Bound to the CheckedChanged of all six buttons; the branches read whichever button is
     ''' checked when it fires.
     ''' </summary>
-    Private Sub RadioButton1_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButton1.CheckedChanged
+    Private Sub RadioButton1_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButton1.CheckedChanged, RadioButton2.CheckedChanged,
+        RadioButton3.CheckedChanged, RadioButton4.CheckedChanged, RadioButton5.CheckedChanged, RadioButton6.CheckedChanged
         If RadioButton1.Checked Then
             vtmo = 9
         ElseIf RadioButton2.Checked Then
