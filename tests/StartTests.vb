@@ -17,3 +17,11 @@ Public Class StartTests
         End Using
     End Sub
 End Class
+
+Public Class HelpTests
+    <Fact>
+    Sub HelpFileIsACompiledHelpBesideTheProgram()
+        Dim chm As String = IO.Path.Combine(IO.Path.GetDirectoryName(New Uri(GetType(Form1).Assembly.CodeBase).LocalPath), "GPIBkybd.chm")
+        Assert.Equal("ITSF", Text.Encoding.ASCII.GetString(IO.File.ReadAllBytes(chm), 0, 4))
+    End Sub
+End Class
