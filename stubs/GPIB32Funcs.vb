@@ -18,7 +18,7 @@ Module GPIB32Funcs
 
     Private Class Board
         Public Devices As New List(Of Instrument)
-        Public Ren As Boolean, Pad As Integer, Tmo As Integer = 12
+        Public Ren As Boolean, Tmo As Integer = 12
     End Class
 
     Private Boards As New Dictionary(Of Integer, Board)
@@ -135,12 +135,7 @@ Module GPIB32Funcs
     Public Sub ibpad(ByVal ud As Integer, ByVal v As Integer)
         Dim b As Board = UdBoard(ud)
         If b Is Nothing Then Return
-        If v < 0 Or v > 30 Then
-            Done(EARG)
-        Else
-            b.Pad = v
-            Done(-1)
-        End If
+        Done(If(v < 0 Or v > 30, EARG, -1))
     End Sub
 
     Public Sub ibsre(ByVal ud As Integer, ByVal v As Integer)
@@ -208,7 +203,8 @@ Module GPIB32Funcs
             Done(EABO, TIMO)
             Return
         End If
-        If termination < 256 AndAlso d.Queue.IndexOf(ChrW(termination)) >= 0 Then n = d.Queue.IndexOf(ChrW(termination)) + 1
+        Dim i As Integer = If(termination < 256, d.Queue.IndexOf(ChrW(termination)), -1)
+        If i >= 0 Then n = i + 1
         n = Math.Min(n, buffer.Length)
         buffer = d.Queue.Substring(0, n) & buffer.Substring(n)
         d.Queue = d.Queue.Substring(n)
