@@ -298,7 +298,9 @@ DevClrDone:
         addrlist(30) = -1
         GPIB32Funcs.FindLstn(BD, addrlist, Devlist, num_addrs)
         If (ibsta And &H8000) Then
-            If (iberr And -1) Or (iberr And -1) Then
+            ' ETAB (20): more listeners than the list holds; EBUS (14): no devices on the bus. The
+            ' list is shown as found; any other error is reported.
+            If (iberr = 20) Or (iberr = 14) Then
                 GoTo FindLastnCont
             End If
             Call gpiberr("FindLstn error")
@@ -329,10 +331,11 @@ FindLastnCont:
                 If I = 0 Then
                     founddev = Devlist(I)
                     addrv = Devlist(I)
+                    Primary_address = Devlist(I)
                     FoundFlg = 1
                 End If
             End If
-            ' With ibcnt 0 the loop body never runs, and FoundNum keeps its previous value.
+            ' With ibcnt 0 the loop body never runs, so Case 0 below clears FoundNum.
             FoundNum = GPIB32Funcs.ibcnt
         Next I
         Select Case GPIB32Funcs.ibcnt
@@ -347,15 +350,17 @@ FindLastnCont:
                 txtResults.Text = txtResults.Text + NL + "Multiple devices found!" + NL + "Enter the correct device address and press the SET button."
             Case 1
                 txtResults.Text = "FindLstn: Found" + Str(GPIB32Funcs.ibcnt) + " device at address = " + adrs
+                If Not ud = 0 Then GPIB32Funcs.ibonl(ud, 0)
                 ud = GPIB32Funcs.ibdev(BD, Primary_address, Sadr, vtmo, 1, eos, ud)
             Case 0
                 Beep()
                 txtResults.Text = "FindLstn: No devices found"
                 FoundFlg = 0
                 founddev = 0
+                FoundNum = 0
             Case Else
                 Beep()
-                txtResults.Text = "FindLstn: Undetermined results - GPIB32Funcs.ibcnt = " = Str(GPIB32Funcs.ibcnt)
+                txtResults.Text = "FindLstn: Undetermined results - GPIB32Funcs.ibcnt = " + Str(GPIB32Funcs.ibcnt)
                 FoundFlg = 0
                 founddev = 0
         End Select
@@ -1187,7 +1192,7 @@ Startover1:
             End If
 
             cmdSetCtlr.Enabled = True
-            txtCtlrAddr.Text = "0"
+            txtCtlrAddr.Text = CStr(Ctlraddr)
 
             cmdFindLstn_Click(cmdFindLstn, New System.EventArgs())
 
@@ -1263,7 +1268,7 @@ GTLDone:
             txtError.Visible = True
         Else
             If FoundFlg = 1 Then
-                GPIB32Funcs.ibconfig(ud, 24, vtmo)
+                GPIB32Funcs.ibconfig(ud, 3, vtmo)   '3: the I/O timeout (IbcTMO)
             End If
         End If
         GPIBSignals()

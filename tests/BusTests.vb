@@ -6,13 +6,18 @@ Public Class BusTests
 
     <Fact>
     Sub ControllerNameBringsUpTheChosenBoard()
-        Using f = Start("GPIB0 5 0 " & Dmm, "GPIB1 7 0 FABRIKAM,LOAD-1,4004,1.0")
+        Using f = Start("GPIB0 5 0 " & Dmm, "GPIB1 1203 0 FABRIKAM,PSU-20,2002,2.1")
             f.combCtlrName.SelectedIndex = 1
-            Assert.StartsWith("FindLstn: Found 1 device at address =  7", f.txtResults.Text)
+            Assert.StartsWith("FindLstn: Found 1 device at address =  1203", f.txtResults.Text)
+            SendCmd(f, "*idn?")
+            Assert.Equal("FABRIKAM,PSU-20,2002,2.1", f.txtResults.Text)
             f.combCtlrName.SelectedIndex = 2
             Assert.StartsWith("Selected GPIB Controller not found", f.txtResults.Text)
             Assert.StartsWith("ibfind error", f.txtError.Text)
             Assert.Contains("<EDVR>", f.txtError.Text)
+            f.cmdFindLstn.PerformClick()
+            Assert.StartsWith("FindLstn error", f.txtError.Text)
+            Assert.Contains("<ENEB>", f.txtError.Text)
         End Using
     End Sub
 
