@@ -662,7 +662,7 @@ SendDone:
 
     End Sub
     Private Sub cmdSet_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdSet.Click
-        Dim NewDev As Short, Primary_address As Short, Secondary_address As Short
+        Dim NewDev As Integer, Primary_address As Short, Secondary_address As Short
         Dim lsd As Short, IsListener As Short, Txtlen As Short
         txtError.Visible = False   'Close error box
         NewDev = VB.Val(txtAddr.Text)
@@ -675,8 +675,9 @@ SendDone:
         ' Cleared before validation. A rejected or absent address leaves every device command
         ' blocked until a Set succeeds.
         FoundFlg = 0
-        ' This is only a numeric range check. The digit count below decides how the text is split.
-        If NewDev >= 100 And NewDev <= 3030 Then
+        ' A numeric range check; the last two digits, the secondary address, are at most 30. The
+        ' digit count below decides how the text is split.
+        If NewDev >= 100 And NewDev <= 3030 And NewDev Mod 100 <= 30 Then
             ' Takes the previous device handle offline before ibdev opens a new one.
             If Not ud = 0 Then GPIB32Funcs.ibonl(ud, 0)
             lsd = Len(txtAddr.Text)
@@ -729,7 +730,7 @@ SetDone:
 
     End Sub
     Private Sub cmdSetCtlr_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdSetCtlr.Click
-        Dim cmdstr As String, NewCtlr As Short
+        Dim cmdstr As String, NewCtlr As Integer
         NewCtlr = VB.Val(txtCtlrAddr.Text)
         combCmd.Text = ""
         txtError.Visible = False

@@ -24,9 +24,11 @@ Public Class BusTests
     <Fact>
     Sub ControllerAddressIsLeftOutOfFindListeners()
         Using f = Start(SampleBus)
-            f.txtCtlrAddr.Text = "31"
-            f.cmdSetCtlr.PerformClick()
-            Assert.StartsWith("Improper value for the Controller Address", f.txtResults.Text)
+            For Each bad As String In {"31", "99999"}
+                f.txtCtlrAddr.Text = bad
+                f.cmdSetCtlr.PerformClick()
+                Assert.StartsWith("Improper value for the Controller Address", f.txtResults.Text)
+            Next
             f.txtCtlrAddr.Text = "5"
             f.cmdSetCtlr.PerformClick()
             Assert.Equal("Controller Address => 5", f.txtResults.Text)
@@ -46,8 +48,10 @@ Public Class BusTests
             Assert.Equal("FABRIKAM,PSU-20,2002,2.1", f.txtResults.Text)
             SetDevice(f, "0")
             Assert.StartsWith("New Device address same as Controller's address", f.txtResults.Text)
-            SetDevice(f, "31")
-            Assert.StartsWith("Device Address outside of 0 to 30 or 100 to 3030 range", f.txtResults.Text)
+            For Each bad As String In {"31", "150", "99999"}
+                SetDevice(f, bad)
+                Assert.StartsWith("Device Address outside of 0 to 30 or 100 to 3030 range", f.txtResults.Text)
+            Next
             SetDevice(f, "7")
             Assert.StartsWith("Device not present at address  7", f.txtResults.Text)
             SendCmd(f, "*idn?")
