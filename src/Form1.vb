@@ -16,7 +16,7 @@ Partial Friend Class Form1
     ''' FoundFlg = 1 means a current device is set. Every device command returns early while it is
     ''' 0.
     ''' </summary>
-    Public FirstTimeFlg As Short, Setpointoff As Short, Ctlraddr As Short, Device As Short
+    Public FirstTimeFlg As Short, Setpointoff As Short, Ctlraddr As Integer, Device As Short
     Public Er As Long, bud As Long, ud As Long, eos As Long, vtmo As Long
     Public Testnum As Short
     Public IDNTestFlg As Short, CMDloopFlg As Short, LpCount As Long, TestHalt As Short

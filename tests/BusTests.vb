@@ -34,6 +34,9 @@ Public Class BusTests
             Assert.Equal("Controller Address => 5", f.txtResults.Text)
             f.cmdFindLstn.PerformClick()
             Assert.StartsWith("FindLstn: Found 2 devices at addresses =  9  1203", f.txtResults.Text)
+            f.txtCtlrAddr.Text = "99999"
+            f.combCtlrName.SelectedIndex = 1
+            Assert.StartsWith("ibpad error", f.txtError.Text)
         End Using
     End Sub
 
