@@ -129,7 +129,7 @@ Partial Friend Class Form1
         GPIBSignals()
     End Sub
     Private Sub cmdAllPoll_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdAllPoll.Click
-        Dim LL As String, n As Short, L As String, Separator As String
+        Dim LL As String, n As Short, Separator As String
         Separator = ""
         combCmd.Text = ""
         If FoundFlg = 0 Then
@@ -268,10 +268,10 @@ DevClrDone:
 
     End Sub
     Private Sub cmdFindLstn_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdFindLstn.Click
-        Dim I As Short, j As Short, FD As Short, adrs As String, addrv As Short
-        Dim Primary_address As Short, Secondary_address As Short
+        Dim I As Short, adrs As String, addrv As Short
+        Dim Primary_address As Short
         Dim Sadr As Short, FoundDevAddr As Short
-        Dim BusAddr As Short, num_addrs As Short, Firstrun As Short
+        Dim num_addrs As Short
         txtError.Visible = False
         combCmd.Text = ""
         adrs = ""
@@ -491,7 +491,7 @@ SendIFCDone:
         GPIBSignals()
     End Sub
     Private Sub cmdRead_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdRead.Click
-        Dim RdStrF As String, cmdstr As String
+        Dim RdStrF As String
         Dim I As Short, KK As Short, J As Short, EndByt As Short
         Dim tmon As Short
 
@@ -663,7 +663,7 @@ SendDone:
     End Sub
     Private Sub cmdSet_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdSet.Click
         Dim NewDev As Integer, Primary_address As Short, Secondary_address As Short
-        Dim lsd As Short, IsListener As Short, Txtlen As Short
+        Dim lsd As Short, IsListener As Short
         txtError.Visible = False   'Close error box
         NewDev = VB.Val(txtAddr.Text)
         ' Checked before FoundFlg is cleared, so this rejection keeps the current device.
@@ -730,7 +730,7 @@ SetDone:
 
     End Sub
     Private Sub cmdSetCtlr_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdSetCtlr.Click
-        Dim cmdstr As String, NewCtlr As Integer
+        Dim NewCtlr As Integer
         NewCtlr = VB.Val(txtCtlrAddr.Text)
         combCmd.Text = ""
         txtError.Visible = False
@@ -893,10 +893,7 @@ foundCtlr:
         lblNDAC.Enabled = False
         lblDAV.Enabled = False
 
-        Dim a As Short, b As Short, e As Short
-        Dim c As String
-        Dim d As String
-        a = 0
+        Dim b As Short
 
         'Initialization
         IDNTestFlg = 0
@@ -1276,7 +1273,6 @@ GTLDone:
     End Sub
 
     Private Sub cmdLLO_Click(sender As Object, e As EventArgs) Handles cmdLLO.Click
-        Dim plist(3) As Short
         txtError.Visible = False
         combCmd.Text = ""
         ' LLO goes to all devices on the board, so it does not need a found device.
