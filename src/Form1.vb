@@ -26,7 +26,7 @@ Partial Friend Class Form1
     ''' resplist holds the poll byte for each Devlist entry at the same index.
     ''' </summary>
     Private Devlist(64) As Short, resplist(64) As Short, addrlist(32) As Short
-    Private alist(1) As Integer, v As Integer
+    Private alist(1) As Integer
     Private Revdate As String = "03-15-2016"
     Public Firstflg As Short
     Private Const winPictureBox As Integer = 2016002
@@ -109,12 +109,10 @@ Partial Friend Class Form1
     Private Sub ckRen_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ckRen.CheckStateChanged
         alist(1) = -1
         If ckRen.CheckState = CheckState.Checked Then
-            v = 1
-            GPIB32Funcs.ibsre(bud, v)   'Set REN line to true state
+            GPIB32Funcs.ibsre(bud, 1)   'Set REN line to true state
             txtResults.Text = "REN Asserted"
         Else
-            v = 0
-            GPIB32Funcs.ibsre(bud, v)   'Set REN line to false state
+            GPIB32Funcs.ibsre(bud, 0)   'Set REN line to false state
             txtResults.Text = "REN deasserted"
         End If
         ' &H8000 is the ERR bit of ibsta. After gpiberr is called with a label, RetMsg holds the
@@ -176,7 +174,7 @@ AllPollExit:
         GPIBSignals()
     End Sub
     Private Sub cmdCLS_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdCLS.Click
-        Dim count As Short, cmdstr As String
+        Dim cmdstr As String
 
         txtError.Visible = False
         If FoundFlg = 0 Then
@@ -196,9 +194,8 @@ AllPollExit:
         If ckLF.CheckState = CheckState.Checked Then
             cmdstr = cmdstr + Chr(10)
         End If
-        count = 2
 
-        GPIB32Funcs.Send(BD, addr, cmdstr, count) 'Send command to device
+        GPIB32Funcs.Send(BD, addr, cmdstr, 2) 'Send command to device
         If (ibsta And &H8000) Then
             Call gpiberr("Send error")
             txtError.Text = RetMsg
@@ -449,7 +446,6 @@ CheckDone:
         GPIBSignals()
     End Sub
     Private Sub cmdIFC_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdIFC.Click
-        Dim iv As Short
         txtError.Visible = False
         combCmd.Text = ""
         GPIB32Funcs.SendIFC(BD)
@@ -463,8 +459,7 @@ CheckDone:
         txtResults.Text = "Interface Clear sent"
         ' CheckState Checked is 1 and Unchecked is 0, which matches the on/off value ibsre takes.
         ' This sets REN back to the checkbox state.
-        iv = ckRen.CheckState
-        GPIB32Funcs.ibsre(bud, iv)
+        GPIB32Funcs.ibsre(bud, ckRen.CheckState)
 
 ' Reached on error too, so both loops stop whether or not IFC was sent.
 SendIFCDone:
@@ -579,7 +574,7 @@ ReadDone:
 
     End Sub
     Private Sub cmdRST_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdRST.Click
-        Dim cmdstr As String, count As Short
+        Dim cmdstr As String
         txtError.Visible = False
         If FoundFlg = 0 Then
             txtResults.Text = "No devices found. Use Findlstn or enter and set a device address"
@@ -600,9 +595,8 @@ ReadDone:
         If ckLF.CheckState = CheckState.Checked Then
             cmdstr = cmdstr + Chr(10)
         End If
-        count = 2
 
-        GPIB32Funcs.Send(BD, addr, cmdstr, count) 'Send command to device
+        GPIB32Funcs.Send(BD, addr, cmdstr, 2) 'Send command to device
         If (ibsta And &H8000) Then
             Call gpiberr("Send error")
             txtError.Text = RetMsg
@@ -616,7 +610,7 @@ RSTDone:
     End Sub
     'Routine checks to see if a command has to be sent the does so and tries to get a response
     Private Sub cmdSend_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdSend.Click
-        Dim cmdstr As String, count As Short
+        Dim cmdstr As String
         txtError.Visible = False
 
         cmdstr = combCmd.Text
@@ -638,10 +632,9 @@ RSTDone:
         If ckLF.CheckState = CheckState.Checked Then
             cmdstr = cmdstr + Chr(10)
         End If
-        count = 2
 
         ' 2 is the end mode for Send (DABend: EOI with the last data byte).
-        GPIB32Funcs.Send(BD, addr, cmdstr, count) 'Send command to device
+        GPIB32Funcs.Send(BD, addr, cmdstr, 2) 'Send command to device
         If (ibsta And &H8000) Then
             Call gpiberr("Send error")
             txtError.Text = RetMsg
@@ -893,8 +886,6 @@ foundCtlr:
         lblNDAC.Enabled = False
         lblDAV.Enabled = False
 
-        Dim b As Short
-
         'Initialization
         IDNTestFlg = 0
         CMDloopFlg = 0
@@ -923,8 +914,7 @@ foundCtlr:
         End If
         txtError.Visible = False
 
-        b = 1                              'Set REN line true
-        GPIB32Funcs.ibsre(bud, b)
+        GPIB32Funcs.ibsre(bud, 1)          'Set REN line true
         If (ibsta And &H8000) Then
             Call gpiberr("ibsre Error")
             txtError.Text = RetMsg
@@ -988,7 +978,7 @@ Startover:
     ''' the same tick when both loops are on.
     ''' </summary>
     Private Sub Timer1_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Timer1.Tick
-        Dim cmdstr As String, count As Short
+        Dim cmdstr As String
         If CMDloopFlg = 0 And IDNTestFlg = 0 Then
             txtCount.Visible = False
             LpCount = 0
@@ -1008,9 +998,8 @@ Startover:
             If ckLF.CheckState = CheckState.Checked Then
                 cmdstr = cmdstr + vbLf
             End If
-            count = 2
 
-            GPIB32Funcs.Send(BD, addr, cmdstr, count) 'Send command to device
+            GPIB32Funcs.Send(BD, addr, cmdstr, 2) 'Send command to device
             If (ibsta And &H8000) Then
                 Call gpiberr("Send error")
                 txtError.Text = RetMsg
@@ -1043,9 +1032,8 @@ Startover:
             If ckLF.CheckState = CheckState.Checked Then
                 cmdstr = cmdstr + Chr(10)
             End If
-            count = 2
 
-            GPIB32Funcs.Send(BD, addr, cmdstr, count)     'Send Cmd String
+            GPIB32Funcs.Send(BD, addr, cmdstr, 2)     'Send Cmd String
             If (ibsta And &H8000) Then
                 Call gpiberr("Send error")
                 txtError.Text = RetMsg
@@ -1167,8 +1155,7 @@ Startover1:
             End If
             txtError.Visible = False
 
-            v = 1                              'Set REN line true
-            GPIB32Funcs.ibsre(bud, v)
+            GPIB32Funcs.ibsre(bud, 1)          'Set REN line true
             If (ibsta And &H8000) Then
                 Call gpiberr("ibsre Error")
                 txtError.Text = RetMsg
