@@ -188,11 +188,11 @@ AllPollExit:
         combCmd.Text = ""
 
         If ckCR.CheckState = CheckState.Checked Then
-            cmdstr = cmdstr + Chr(13)
+            cmdstr = cmdstr + vbCr
         End If
 
         If ckLF.CheckState = CheckState.Checked Then
-            cmdstr = cmdstr + Chr(10)
+            cmdstr = cmdstr + vbLf
         End If
 
         GPIB32Funcs.Send(BD, addr, cmdstr, 2) 'Send command to device
@@ -520,10 +520,10 @@ SendIFCDone:
 
         ' Each NUL becomes "*" in place, so the length never changes, e.g. "AB<NUL>C" becomes
         ' "AB*C". tmon records that one was found.
-        If InStr(RdStrF, Chr(0)) <> 0 Then 'Check for NULL characters in response , none expected
-            Do While InStr(RdStrF, Chr(0)) <> 0
+        If InStr(RdStrF, vbNullChar) <> 0 Then 'Check for NULL characters in response , none expected
+            Do While InStr(RdStrF, vbNullChar) <> 0
                 KK = Len(RdStrF)
-                J = InStr(RdStrF, Chr(0))
+                J = InStr(RdStrF, vbNullChar)
                 RdStrF = VB.Left(RdStrF, J - 1) + "*" + VB.Right(RdStrF, KK - J)
                 tmon = 1
             Loop
@@ -589,11 +589,11 @@ ReadDone:
         combCmd.Text = ""
 
         If ckCR.CheckState = CheckState.Checked Then
-            cmdstr = cmdstr + Chr(13)
+            cmdstr = cmdstr + vbCr
         End If
 
         If ckLF.CheckState = CheckState.Checked Then
-            cmdstr = cmdstr + Chr(10)
+            cmdstr = cmdstr + vbLf
         End If
 
         GPIB32Funcs.Send(BD, addr, cmdstr, 2) 'Send command to device
@@ -626,11 +626,11 @@ RSTDone:
         ' ckCR and ckLF exclude each other, so at most one terminator is appended. With both
         ' unchecked, nothing is appended.
         If ckCR.CheckState = CheckState.Checked Then
-            cmdstr = cmdstr + Chr(13)
+            cmdstr = cmdstr + vbCr
         End If
 
         If ckLF.CheckState = CheckState.Checked Then
-            cmdstr = cmdstr + Chr(10)
+            cmdstr = cmdstr + vbLf
         End If
 
         ' 2 is the end mode for Send (DABend: EOI with the last data byte).
@@ -819,7 +819,7 @@ TrigDone:
         cmdLLO.Enabled = False
         frmTimeout.Enabled = False
         SPACE80S = Space(100)                                       'String for display
-        NL = Chr(13) + Chr(10)                                      'End of line characters CRLF
+        NL = vbCrLf                                                 'End of line characters CRLF
         txtRev.Text = "Revised N13 " + Revdate   'Display revision and date
 
         txtError.Text = ""
@@ -1026,11 +1026,11 @@ Startover:
             End If
             cmdstr = combCmd.Text
             If ckCR.CheckState = CheckState.Checked Then
-                cmdstr = cmdstr + Chr(13)
+                cmdstr = cmdstr + vbCr
             End If
 
             If ckLF.CheckState = CheckState.Checked Then
-                cmdstr = cmdstr + Chr(10)
+                cmdstr = cmdstr + vbLf
             End If
 
             GPIB32Funcs.Send(BD, addr, cmdstr, 2)     'Send Cmd String
