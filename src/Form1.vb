@@ -12,14 +12,14 @@ Partial Friend Class Form1
     Public NL As String
     Public Msg_Format As String
     Public Cmd As String
-    ''' <summary>
-    ''' FoundFlg = 1 means a current device is set. Every device command returns early while it is
-    ''' 0.
-    ''' </summary>
     Public FirstTimeFlg As Short, Setpointoff As Short, Ctlraddr As Integer, Device As Short
     Public Er As Long, bud As Long, ud As Long, eos As Long, vtmo As Long
     Public Testnum As Short
     Public IDNTestFlg As Short, CMDloopFlg As Short, LpCount As Long, TestHalt As Short
+    ''' <summary>
+    ''' FoundFlg = 1 means a current device is set. Every device command returns early while it is
+    ''' 0.
+    ''' </summary>
     Public founddev As Long, FoundFlg As Short, FoundNum As Short
     ''' <summary>
     ''' Devlist ends with -1 after the found entries, and Devlist(0) = -1 means an empty list.
@@ -298,14 +298,14 @@ DevClrDone:
             ' ETAB (20): more listeners than the list holds; EBUS (14): no devices on the bus. The
             ' list is shown as found; any other error is reported.
             If (iberr = 20) Or (iberr = 14) Then
-                GoTo FindLastnCont
+                GoTo FindLstnCont
             End If
             Call gpiberr("FindLstn error")
             txtError.Text = RetMsg
             txtError.Visible = True
-            GoTo FindLastnCont1
+            GoTo FindLstnCont1
         End If
-FindLastnCont:
+FindLstnCont:
         adrs = ""
         For I = 0 To GPIB32Funcs.ibcnt - 1
             ' Values above &H6000 carry a secondary address in the high byte. Plain primary
@@ -365,7 +365,7 @@ FindLastnCont:
         ' Keeps Devlist terminated, so AllPoll and FindRQS can test Devlist(0) = -1 for an empty
         ' list.
         Devlist(FoundNum) = -1 'Terminate address list
-FindLastnCont1:
+FindLstnCont1:
         txtAddr.Text = CStr(founddev)
         addr = addrv
         GPIBSignals()
