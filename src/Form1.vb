@@ -530,7 +530,7 @@ SendIFCDone:
         End If
         ' Cuts at the first CR, or at the first LF if there is no CR. Any text after it is
         ' dropped.
-        If ckDispAll.CheckState = CheckState.Unchecked Then 'Strip CF, LF or CRLF terminators
+        If ckDispAll.CheckState = CheckState.Unchecked Then 'Strip CR, LF or CRLF terminators
             I = InStr(RdStrF, vbCr)
             If I <> 0 Then
                 RdStrF = VB.Left(RdStrF, I - 1)
@@ -541,7 +541,7 @@ SendIFCDone:
         Else
             ' Every CR is shown as <cr> and every LF as <lf>. Each replacement makes the string 3
             ' characters longer, so KK is taken again before each one.
-            Do While InStr(RdStrF, vbCr) <> 0   'Replace CF with <cf> or LF with <lf>
+            Do While InStr(RdStrF, vbCr) <> 0   'Replace CR with <cr> or LF with <lf>
                 KK = Len(RdStrF)
                 J = InStr(RdStrF, vbCr)
                 If J = 1 Then

@@ -1,7 +1,4 @@
 Imports System.Runtime.InteropServices
-''' <summary>
-''' Binds the ANSI HtmlHelp export, so help file paths are marshalled as ANSI strings.
-''' </summary>
 Module Module1
 
 #Region "Help file stuff"
@@ -20,6 +17,9 @@ Module Module1
 
     ' allows help file to be run from within program
     ' API for the CHM format command
+    ''' <summary>
+    ''' Binds the ANSI HtmlHelp export, so help file paths are marshalled as ANSI strings.
+    ''' </summary>
     <DllImport("hhctrl.ocx", EntryPoint:="HtmlHelpA", ExactSpelling:=True, CharSet:=CharSet.Ansi, SetLastError:=True)> Public Function HtmlHelp(ByVal hwndCaller As Integer, _
         <MarshalAs(UnmanagedType.VBByRefStr)> ByRef pszFile As String, ByVal uCommand As Integer, ByVal dwData As Integer) As Integer
     End Function
